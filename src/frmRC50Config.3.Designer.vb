@@ -1,0 +1,67 @@
+Partial Class frmRC50Config
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox54 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox55 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox56 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox57 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox58 As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents pnPg As System.Windows.Forms.Panel
+    Friend WithEvents lblPg As System.Windows.Forms.Label
+    Friend WithEvents pgBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnTagDelete As System.Windows.Forms.Button
+    Friend WithEvents chkTagSelectAll As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboStopBits As System.Windows.Forms.ComboBox
+    Friend WithEvents cboParityBit As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDataBits As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cboBaudRate As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents cboModbusProtocol As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cboModbusInf As System.Windows.Forms.ComboBox
+    Friend WithEvents btnModTask As System.Windows.Forms.Button
+    Friend WithEvents txtTaskDelayMs As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnUpdateTagMode As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnWriteConfig As System.Windows.Forms.Button
+    Friend WithEvents btnReadConfig As System.Windows.Forms.Button
+    Friend WithEvents btnDisconnect As System.Windows.Forms.Button
+    Friend WithEvents btnConnect As System.Windows.Forms.Button
+    Friend WithEvents btnRebootHW As System.Windows.Forms.Button
+    Friend WithEvents btnSetRTC As System.Windows.Forms.Button
+    Friend WithEvents btnReadTag As System.Windows.Forms.Button
+    Friend WithEvents mnu As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents smuNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents smuOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents smuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents smuSaveAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents smuClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents smuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAutoReadDataTagSec As System.Windows.Forms.TextBox
+
+End Class
