@@ -404,9 +404,9 @@ Public Class bcDataTag
     ''' </summary>
     Public Function CalScaleResolution() As Boolean
         Select Case Me.TagType
-            Case enTagType.DigitalInput
+            Case enTagDataType.NA_type
                 ScaleGain = 0
-            Case enTagType.DigitalOutput, enTagType.LogicalOutput, enTagType.HexArray
+            Case enTagDataType.BIT_type, enTagDataType.CHAR_type, enTagDataType.STRING_type
                 ScaleGain = 1
             ' Gain is output span over input span. For example, input 0 to 4095 and output 0 to
             ' 100 give 100 / 4095, about 0.02442.
@@ -517,12 +517,12 @@ Public Class bcDataTag
 
     ''' <summary>
     ''' Loads default quantity, swap, scaling range and gain for the new tag type and overwrites any
-    ''' values the user entered earlier. Types not listed here, such as DigitalInput, leave every
+    ''' values the user entered earlier. Types not listed here, such as NA_type, leave every
     ''' setting unchanged.
     ''' </summary>
     Private Sub bcDataTag_TagType_Changed(ByVal xOldValue As Object) Handles Me.TagType_Changed
         Select Case TagType
-            Case enTagType.DigitalOutput
+            Case enTagDataType.BIT_type
                 Me.Setting("Quantity") = 1
                 Me.Setting("DataSwap") = 0
                 Me.Setting("ScaleInputMin") = 0
@@ -532,7 +532,7 @@ Public Class bcDataTag
                 ' ScaleGain is set directly here, not through CalScaleResolution.
                 Me.Setting("ScaleGain") = 1
                 Me.Setting("DecimalPoint") = 0
-            Case enTagType.LogicalOutput
+            Case enTagDataType.CHAR_type
                 Me.Setting("Quantity") = 1
                 Me.Setting("DataSwap") = 0
                 Me.Setting("ScaleInputMin") = 0
@@ -541,8 +541,8 @@ Public Class bcDataTag
                 Me.Setting("ScaleOutputMax") = 1
                 Me.Setting("ScaleGain") = 1
                 Me.Setting("DecimalPoint") = 0
-            ' Char, UChar and Int8 leave DecimalPoint unchanged.
-            Case enTagType.Char
+            ' INT8, UINT8 and BCD8 leave DecimalPoint unchanged.
+            Case enTagDataType.INT8_Type
                 Me.Setting("Quantity") = 1
                 Me.Setting("DataSwap") = 0
                 Me.Setting("ScaleInputMin") = -128
@@ -550,7 +550,7 @@ Public Class bcDataTag
                 Me.Setting("ScaleOutputMin") = -128
                 Me.Setting("ScaleOutputMax") = 127
                 Me.Setting("ScaleGain") = 1
-            Case enTagType.UChar, enTagType.Int8
+            Case enTagDataType.UINT8_type, enTagDataType.BCD8_type
                 Me.Setting("Quantity") = 1
                 Me.Setting("DataSwap") = 0
                 Me.Setting("ScaleInputMin") = 0
@@ -558,7 +558,7 @@ Public Class bcDataTag
                 Me.Setting("ScaleOutputMin") = 0
                 Me.Setting("ScaleOutputMax") = 255
                 Me.Setting("ScaleGain") = 1
-            Case enTagType.Short
+            Case enTagDataType.INT16_type
                 Me.Setting("Quantity") = 1
                 ' DataSwap values 0 and 1 are kept for 16-bit types. Any value above 1 is reset to
                 ' 0.
@@ -571,7 +571,7 @@ Public Class bcDataTag
                 Me.Setting("ScaleOutputMax") = 32767
                 Me.Setting("ScaleGain") = 1
                 Me.Setting("DecimalPoint") = 0
-            Case enTagType.UShort, enTagType.Int16
+            Case enTagDataType.UINT16_type, enTagDataType.BCD16_type
                 Me.Setting("Quantity") = 1
                 If Me.DataSwap > 1 Then
                     Me.Setting("dataswap") = 0
@@ -582,7 +582,7 @@ Public Class bcDataTag
                 Me.Setting("ScaleOutputMax") = 65535
                 Me.Setting("ScaleGain") = 1
                 Me.Setting("DecimalPoint") = 0
-            Case enTagType.Int, enTagType.UInt, enTagType.Float, enTagType.Int32
+            Case enTagDataType.INT32_type, enTagDataType.UINT32_type, enTagDataType.FLOAT_type, enTagDataType.BCD32_type
                 ' These types take two registers each. DataSwap is left as it was, so a swap
                 ' choice made earlier is kept.
                 Me.Setting("Quantity") = 2
@@ -592,7 +592,7 @@ Public Class bcDataTag
                 Me.Setting("ScaleOutputMax") = 100
                 Me.Setting("ScaleGain") = 1
                 Me.Setting("DecimalPoint") = 0
-            Case enTagType.HexArray
+            Case enTagDataType.STRING_type
                 ' A positive array length set earlier is kept. Only zero or a negative length is
                 ' raised to 1.
                 If Me.Quantity <= 0 Then

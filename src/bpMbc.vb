@@ -1783,15 +1783,15 @@ Public Class bpMbc
 
 
     ''' <summary>
-    ''' xAddress is the serial port name for CommChanel and the IP address for any other type. The
+    ''' xAddress is the serial port name for SerialPort_Chanel and the IP address for any other type. The
     ''' channel takes the serial settings and port as they are at this call; later changes to those
     ''' fields do not reach it.
     ''' </summary>
     Public Function CreateChanel(ByVal xChanelType As enChanelType, ByVal xAddress As String) As bcChanel
         Dim res As bcChanel
-        ' Every value other than CommChanel produces a TCP channel.
+        ' Every value other than SerialPort_Chanel produces a TCP channel.
         Select Case xChanelType
-            Case enChanelType.CommChanel
+            Case enChanelType.SerialPort_Chanel
                 res = New bcChanelComm()
                 With DirectCast(res, bcChanelComm)
                     .ReceiveTimeout = 1000

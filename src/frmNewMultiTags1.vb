@@ -52,7 +52,7 @@ Public Class frmNewMultiTags1
     End Function
 
     Private Sub cboRegType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRegType.SelectedIndexChanged
-        Dim mrType As enModbusRegType
+        Dim mrType As enModCmdNo
 
 
         ' Setting DataSource in InitData raises this event before any tag is bound, so filtering
@@ -66,7 +66,7 @@ Public Class frmNewMultiTags1
         Select Case mrType
 
             'Hold register only:
-            Case enModbusRegType.ReadHoldReg_3
+            Case enModCmdNo.Read_Holding
                 ' mdvTagType is cboTagType's own list, so this filter changes which data types are
                 ' offered. If the current type was filtered out, both the tag and the combo are
                 ' moved to UINT16 so they agree.
@@ -77,7 +77,7 @@ Public Class frmNewMultiTags1
                 End If
 
                 'Read input reg:
-            Case enModbusRegType.ReadInputReg_4
+            Case enModCmdNo.Read_InputRegister
                 mdvTagType.RowFilter = "PropValue > 1 "
                 If mDataTag.TagType <= 1 Then
                     mDataTag.TagType = enTagDataType.UINT16_type
@@ -85,7 +85,7 @@ Public Class frmNewMultiTags1
                 End If
 
                 'Read/write coil:
-            Case enModbusRegType.ReadCoil_1, enModbusRegType.WriteCoil_5
+            Case enModCmdNo.Read_Coil
                 mdvTagType.RowFilter = "PropValue=1"
                 ' Only the combo is set here; the OnPropertyChanged binding on SelectedValue
                 ' carries the value to the tag.
@@ -116,10 +116,10 @@ Public Class frmNewMultiTags1
 
         Select Case mDataType
 
-            Case enTagDataType.SWITCH_type
+            Case enTagDataType.BIT_type
                 txtQty.ReadOnly = True
                 ' cboDataSwap's source is the DataView made in InitData, so this cast needs
-                ' InitData to have run. The swap ceiling is 0 for switch, enumerate and message
+                ' InitData to have run. The swap ceiling is 0 for bit, char and string
                 ' types, 1 for the 16 and 32 bit types, and 3 for the types in the last numeric
                 ' case.
                 DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 0"
@@ -129,7 +129,7 @@ Public Class frmNewMultiTags1
                 txtAdjGain.ReadOnly = True
                 txtAdjOffset.ReadOnly = True
 
-            Case enTagDataType.ENUMERATE_type
+            Case enTagDataType.CHAR_type
                 txtQty.ReadOnly = True
                 DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 0"
 
@@ -141,19 +141,19 @@ Public Class frmNewMultiTags1
                 txtAdjGain.ReadOnly = True
                 txtAdjOffset.ReadOnly = True
 
-            Case enTagDataType.DINT16_type, enTagDataType.UINT16_type, enTagDataType.BINARY16_type
+            Case enTagDataType.INT16_type, enTagDataType.UINT16_type, enTagDataType.BCD16_type
                 txtQty.ReadOnly = True
                 DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 1"
 
-            Case enTagDataType.FLOAT_DCBA_type, enTagDataType.FLOAT_BADC_type, enTagDataType.BINARY32_type
+            Case enTagDataType.INT8_Type, enTagDataType.UINT8_type, enTagDataType.BCD8_type
                 txtQty.ReadOnly = True
                 DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 1"
 
-            Case enTagDataType.FLOAT_DCBAM_type, enTagDataType.FLOAT_MBADC_type, enTagDataType.INT40_type, enTagDataType.BCD40_type
+            Case enTagDataType.INT32_type, enTagDataType.UINT32_type, enTagDataType.FLOAT_type, enTagDataType.BCD32_type
                 txtQty.ReadOnly = True
                 DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 3"
 
-            Case enTagDataType.MESSAGE_type
+            Case enTagDataType.STRING_type
                 txtQty.ReadOnly = False
                 DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 0"
 
