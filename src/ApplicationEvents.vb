@@ -22,7 +22,7 @@ Namespace My
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             bpMbc.MbcApp = New bpMbc
-            If Not bpMbc.MbcApp.InitData(New NSSLib.cDaConn(NSSLib.DataProviderType.OLEDB, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Info.DirectoryPath & "\RC50Utility.db;Persist Security Info=False", 1000)) Then
+            If Not bpMbc.MbcApp.InitData(New NSSLib.cDaConn(NSSLib.DataProviderType.OLEDB, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(Info.DirectoryPath, "RC50Utility.db") & ";Persist Security Info=False", 1000)) Then
                 MsgBox(bpMbc.MbcApp.ErrMessage)
                 e.Cancel = True
             End If

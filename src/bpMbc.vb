@@ -1697,17 +1697,19 @@ Public Class bpMbc
 
             ' Each call copies the rows for one PropName. A property with no rows gives an empty
             ' list, not Nothing.
+            ' A list bound to a setting takes that setting's type, so that a combo box finds the
+            ' stored value among its items.
             mdtBaudRateValue = CreatePropValueTable("Baudrate")
-            mdtDatabitValue = CreatePropValueTable("DataBit")
-            mdtParityBitValue = CreatePropValueTable("ParityBit")
-            mdtStopBitValue = CreatePropValueTable("StopBit")
-            mdtDataTransferModeValue = CreatePropValueTable("DataTransferMode")
+            mdtDatabitValue = CreatePropValueTable("DataBit", GetType(System.Byte))
+            mdtParityBitValue = CreatePropValueTable("ParityBit", GetType(System.Byte))
+            mdtStopBitValue = CreatePropValueTable("StopBit", GetType(System.Byte))
+            mdtDataTransferModeValue = CreatePropValueTable("DataTransferMode", GetType(System.Int16))
             mdtDHCPEnableValue = CreatePropValueTable("DHCPEnable")
-            mdtLoggingEnableValue = CreatePropValueTable("LoggingEnable")
-            mdtSerialInterfaceModeValue = CreatePropValueTable("SerialInterfaceMode")
-            mdtSerialProtocolValue = CreatePropValueTable("SerialProtocol")
-            ' These pass Int16, so PropValue takes that type; the others keep the Int32 from
-            ' CreateTable_PropValue. A stored value outside -32768..32767 makes the conversion
+            mdtLoggingEnableValue = CreatePropValueTable("LoggingEnable", GetType(System.Int16))
+            mdtSerialInterfaceModeValue = CreatePropValueTable("SerialInterfaceMode", GetType(System.Byte))
+            mdtSerialProtocolValue = CreatePropValueTable("SerialProtocol", GetType(System.Int16))
+            ' These pass Int16, so PropValue takes that type; the others without a type keep the
+            ' Int32 from CreateTable_PropValue. A stored value outside -32768..32767 makes the conversion
             ' throw and InitData return False.
             mdtTableTagUpdateFlagValue = CreatePropValueTable("SynchronizeTableFlag", GetType(System.Int16))
             mdtTableTagUpdateModeValue = CreatePropValueTable("SynchronizeTableMode", GetType(System.Int16))

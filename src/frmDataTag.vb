@@ -52,16 +52,16 @@ Public Class frmDataTag
 			Select Case CInt(cboRegType.SelectedValue)
 				Case 1, 2
 					mdvTagType.RowFilter = "PropValue=1"
-					cboTagType.SelectedValue = 1
+					cboTagType.SelectedValue = CShort(1)
 				Case 4
 					mdvTagType.RowFilter = "PropValue > 1 "
 					If mDataTag.TagType <= 1 Then
-						cboTagType.SelectedValue = enTagDataType.UINT16_type
+						cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
 					End If
 				Case 3
 					mdvTagType.RowFilter = "PropValue>1"
 					If mDataTag.TagType <= 1 Then
-						cboTagType.SelectedValue = enTagDataType.UINT16_type
+						cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
 					End If
 			End Select
 		End If

@@ -30,11 +30,13 @@ Public Class frmExtras
         Else
             mMbcConfig.SystemConfig.ExtraEnable = 0
         End If
-        ' Hide keeps the instance alive for the caller to read or show again.
-        Me.Hide()
+        mMbcConfig.Extras.Message = txtExtra.Text
+        ' Closing a dialog shown with ShowDialog only hides it, so the instance stays alive for the
+        ' caller to read or show again; Mono ends the dialog on Close, not on Hide.
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

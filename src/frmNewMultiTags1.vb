@@ -73,7 +73,7 @@ Public Class frmNewMultiTags1
                 mdvTagType.RowFilter = "PropValue>1"
                 If mDataTag.TagType <= 1 Then
                     mDataTag.TagType = enTagDataType.UINT16_type
-                    cboTagType.SelectedValue = enTagDataType.UINT16_type
+                    cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
                 End If
 
                 'Read input reg:
@@ -81,7 +81,7 @@ Public Class frmNewMultiTags1
                 mdvTagType.RowFilter = "PropValue > 1 "
                 If mDataTag.TagType <= 1 Then
                     mDataTag.TagType = enTagDataType.UINT16_type
-                    cboTagType.SelectedValue = enTagDataType.UINT16_type
+                    cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
                 End If
 
                 'Read/write coil:
@@ -89,7 +89,7 @@ Public Class frmNewMultiTags1
                 mdvTagType.RowFilter = "PropValue=1"
                 ' Only the combo is set here; the OnPropertyChanged binding on SelectedValue
                 ' carries the value to the tag.
-                cboTagType.SelectedValue = 1
+                cboTagType.SelectedValue = CShort(1)
 
         End Select
 

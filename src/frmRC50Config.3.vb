@@ -21,7 +21,7 @@ Partial Public Class frmRC50Config
     Public Function InitData(ByVal xbpMbc As bpMbc) As Boolean
         ' Later code compares mbpConfig.FileName with this path to tell an unsaved new config from
         ' a real file.
-        ConfigFilePrototype = My.Application.Info.DirectoryPath & "\" & ConfigFilePrototype
+        ConfigFilePrototype = IO.Path.Combine(My.Application.Info.DirectoryPath, ConfigFilePrototype)
         mpg = New cProgress
         MBC = xbpMbc
         mDC = MBC.DC
@@ -92,20 +92,20 @@ Partial Public Class frmRC50Config
         End With
 
         With dgcDataType
-            .DisplayMember = "Valuename"
-            .ValueMember = "Propvalue"
+            .DisplayMember = "ValueName"
+            .ValueMember = "PropValue"
             .DataSource = New DataView(MBC.TagTypeValueTb)
         End With
 
         With dgcTag_DataSwap
-            .DisplayMember = "Valuename"
-            .ValueMember = "Propvalue"
+            .DisplayMember = "ValueName"
+            .ValueMember = "PropValue"
             .DataSource = New DataView(MBC.DataSwapValueTb)
         End With
 
         With dgcTagLastStatus
             .DisplayMember = "ValueName"
-            .ValueMember = "Propvalue"
+            .ValueMember = "PropValue"
             .DataSource = New DataView(MBC.TagLastStatusTb)
         End With
 
@@ -252,7 +252,7 @@ Partial Public Class frmRC50Config
             Dim xPath As String = OpenFileDialog1.FileName
             Dim mpgconfig As bpMbcConfig = MBC.CreateMbcConfig
             If Not mpgconfig.Open(xPath) Then
-                mErrMessage = MBC.ErrMessage
+                mErrMessage = mpgconfig.ErrMessage
                 MsgBox(xPath + vbCrLf + mErrMessage)
             Else
                 Update_UI(mpgconfig)
@@ -289,7 +289,7 @@ Partial Public Class frmRC50Config
                 Dim xFilepath As String = mbpConfig.FileName
                 ' The new file starts as a copy of the current one and then receives the current
                 ' data. If the copy throws, FileName keeps the old path.
-                My.Computer.FileSystem.CopyFile(xFilepath, xPth, FileIO.UIOption.OnlyErrorDialogs)
+                My.Computer.FileSystem.CopyFile(xFilepath, xPth, True)
                 mbpConfig.FileName = xPth
                 mbpConfig.CreateTasksFromTags()
                 If Not mbpConfig.Save Then
@@ -460,9 +460,9 @@ Partial Public Class frmRC50Config
 
     Private Sub Update_UI(ByVal m As bpMbcConfig)
         With m
-            bscSystemStatus.ResetCurrentItem()
-            bscSystemConfig.ResetCurrentItem()
-            bscModConfig.ResetCurrentItem()
+            bscSystemStatus.ResetBindings(False)
+            bscSystemConfig.ResetBindings(False)
+            bscModConfig.ResetBindings(False)
 
             chkUseStaticDNS.Checked = .SystemConfig.UseStaticDNS = 1
             chkUseStaticDNS_CheckedChanged(chkUseStaticDNS, Nothing)

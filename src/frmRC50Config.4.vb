@@ -85,7 +85,7 @@ Partial Public Class frmRC50Config
         End Try
         mbpConfig.RearrangeTagNo()
         mbpConfig.ModbusConfig.TotalOfTags = objTable.Rows.Count
-        bscModConfig.ResetCurrentItem()
+        bscModConfig.ResetBindings(False)
         ' CreateTasksFromTags returns False on failure, and ErrMessage holds the reason.
         If mbpConfig.CreateTasksFromTags = False Then    ' CodeNagative
             MsgBox(mbpConfig.ErrMessage)
@@ -192,7 +192,7 @@ Partial Public Class frmRC50Config
         End Try
         mbpConfig.RearrangeTagNo()
         mbpConfig.ModbusConfig.TotalOfTags = objTable.Rows.Count
-        bscModConfig.ResetCurrentItem()
+        bscModConfig.ResetBindings(False)
         If mbpConfig.CreateTasksFromTags = False Then    ' CodeNagative
             MsgBox(mbpConfig.ErrMessage)
         End If
@@ -205,7 +205,7 @@ Partial Public Class frmRC50Config
         objTable.Rows.Clear()
         mbpConfig.ModbusConfig.TotalOfTags = objTable.Rows.Count
         mbpConfig.CreateTasksFromTags()
-        bscModConfig.ResetCurrentItem()
+        bscModConfig.ResetBindings(False)
     End Sub
 
     Private Sub dgvDataTag_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDataTag.CellDoubleClick
@@ -217,6 +217,9 @@ Partial Public Class frmRC50Config
         ' The empty new-row line has no DataBoundItem.
         If (obj.DataBoundItem IsNot Nothing) Then
             '22-Aug-2011
+            ' Under Mono a double-click can start editing the cell, which would write its old text
+            ' back over the dialog's edit; ending it first leaves the row to the dialog.
+            dgvDataTag.EndEdit()
             mfrmTag.DataTag = New bcDataTag(CType(obj.DataBoundItem, DataRowView).Row)
             mfrmTag.ShowDialog(Me)
             mbpConfig.RearrangeTagNo()
@@ -269,7 +272,7 @@ Partial Public Class frmRC50Config
         Next
         mbpConfig.ModbusConfig.TotalOfTags = objTable.Rows.Count
         mbpConfig.CreateTasksFromTags()
-        bscModConfig.ResetCurrentItem()
+        bscModConfig.ResetBindings(False)
     End Sub
 
     Private Sub dgvDataTag_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDataTag.CellEndEdit
@@ -309,9 +312,9 @@ Partial Public Class frmRC50Config
 
     Private Sub txtHostName_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles txtHostName.Validated
         If Not IsNothing(mbpConfig) Then
-            ' ResetCurrentItem refreshes every control bound to the system config, not only this
+            ' ResetBindings refreshes every control bound to the system config, not only this
             ' box.
-            Me.bscSystemConfig.ResetCurrentItem()
+            Me.bscSystemConfig.ResetBindings(False)
         End If
     End Sub
 

@@ -17,7 +17,7 @@ Public Class cDaConn
         Dim xFile As String = ""
         For Each xPart As String In xConnectionString.Split(";"c)
             If xPart.Trim.StartsWith("Data Source=", StringComparison.OrdinalIgnoreCase) Then
-                xFile = xPart.Substring(xPart.IndexOf("="c) + 1).Trim.Replace("\"c, IO.Path.DirectorySeparatorChar)
+                xFile = xPart.Substring(xPart.IndexOf("="c) + 1).Trim
             End If
         Next
         mConnection = New SqliteConnection("Data Source=" & xFile & ";Version=3;FailIfMissing=True;Default Timeout=" & Math.Max(1, xTimeout \ 1000))
