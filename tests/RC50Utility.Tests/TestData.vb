@@ -26,3 +26,35 @@ Module TestData
         Return xConfig
     End Function
 End Module
+
+''' <summary>
+''' Runs xAction on the first open form of type T once it shows, as a user answering a dialog that
+''' the program opens with ShowDialog.
+''' </summary>
+Module Dialogs
+    Public Sub WhenShown(Of T As System.Windows.Forms.Form)(ByVal xAction As Action(Of T))
+        Dim xTimer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler xTimer.Tick, Sub()
+                                    For Each xForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+                                        If TypeOf xForm Is T AndAlso xForm.Visible Then
+                                            xTimer.Stop()
+                                            xAction(DirectCast(xForm, T))
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        xTimer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' The main window on a copy of the prototype, shown as File > New shows it, on its Tags tab.
+    ''' </summary>
+    Public Function NewWindow(ByVal xMbc As bpMbc) As frmRC50Config
+        Dim xForm As New frmRC50Config
+        Assert.True(xForm.InitData(xMbc), xForm.ErrMessage)
+        xForm.MbcConfig = OpenConfig(xMbc, CopyOfModel())
+        xForm.Show()
+        xForm.tb.SelectedIndex = 2
+        Return xForm
+    End Function
+End Module
