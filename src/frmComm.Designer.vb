@@ -66,7 +66,6 @@ Partial Class frmComm
         Me.txtAddress.Location = New System.Drawing.Point(110, 72)
         Me.txtAddress.Name = "txtAddress"
         Me.txtAddress.Size = New System.Drawing.Size(200, 21)
-        Me.txtAddress.Text = "127.0.0.1"
         '
         'btnOk
         '

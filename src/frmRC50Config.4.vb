@@ -405,7 +405,7 @@ Partial Public Class frmRC50Config
                             If Me.mChanel.SendMessage(byBuff) Then
                                 If mProtocol.Decode(mChanel.GetByteData) Then
                                     lstr = lstr & mProtocol.MessageData
-                                    byBuff = mbpConfig.ConvAsciiToStringByte(lstr, lstr.Length)
+                                    byBuff = mbpConfig.ConvAsciiToStringByte(lstr, lstr.Length \ 2)
                                     ' Trim drops whitespace padding around the decoded text.
                                     lblResp.Text = System.Text.Encoding.ASCII.GetString(byBuff).Trim
                                 Else

@@ -305,7 +305,7 @@ Public Class frmTagUpdateMode
         xRspLVal += mProtocol.MessageData
 
         ' แปลงให้อยู่ในรูป string
-        Dim xStrByte() As Byte = mMbcConfig.ConvAsciiToStringByte(xRspLVal, xRspLVal.Length)
+        Dim xStrByte() As Byte = mMbcConfig.ConvAsciiToStringByte(xRspLVal, xRspLVal.Length \ 2)
         txtResp.Text = System.Text.Encoding.ASCII.GetString(xStrByte).Trim
     End Sub
 
