@@ -40,7 +40,7 @@ Public Class DeviceServer
                 Dim xThread As New Threading.Thread(Sub() Serve(xClient)) With {.IsBackground = True}
                 xThread.Start()
             Loop
-        Catch ex As SocketException
+        Catch ex As Exception
             ' The listener was stopped.
         End Try
     End Sub
@@ -61,8 +61,8 @@ Public Class DeviceServer
                         xFrame.Append(ChrW(xByte))
                     End If
                 Loop
-            Catch ex As IO.IOException
-                ' The program closed the connection.
+            Catch ex As Exception
+                ' The program closed the connection, or the listener was stopped.
             End Try
         End Using
     End Sub

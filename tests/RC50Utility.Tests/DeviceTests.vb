@@ -112,6 +112,160 @@ Public Class DeviceTests
         xChanel.Disconnect()
     End Sub
 
+    Private Function ConnectedChanel() As bcChanel
+        Dim xChanel As bcChanel = mMbc.CreateChanel(enChanelType.TCPIP_Chanel, "127.0.0.1")
+        Assert.True(xChanel.Connect, xChanel.ErrMessage)
+        Return xChanel
+    End Function
+
+    <Fact>
+    Public Sub SetWritesTheChosenTimeToTheDeviceClockAndReadsItBack()
+        Dim xConfig As bpMbcConfig = OpenConfig(mMbc, CopyOfModel())
+        Dim xForm As New frmRTC
+        Assert.True(xForm.InitData(mMbc, ConnectedChanel, xConfig), xForm.ErrMessage)
+        xForm.Show()
+        xForm.dtpSetHwDateTime.Value = New Date(2030, 1, 2, 3, 4, 5)
+        Dim xMessage As String = Nothing
+        WhenMessage(Sub(t) xMessage = t)
+        xForm.btnSetHwDateTime.PerformClick()
+
+        Assert.Equal("Set Real Time Clock completed.", xMessage)
+        ' Second, minute, hour, day, month and year from 2000, at the SystemTime register.
+        Assert.Equal(New Byte() {5, 4, 3, 2, 1, 30}, mDevice.Memory.Skip(&H4C).Take(6))
+        Assert.Equal(New Date(2030, 1, 2, 3, 4, 5), xConfig.SystemStatus.SystemTime)
+        xForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TheDeviceTimeShownFollowsTheOffsetReadFromTheDevice()
+        Dim xDeviceTime As Date = Now.AddHours(-5)
+        Array.Copy(New Byte() {CByte(xDeviceTime.Second), CByte(xDeviceTime.Minute), CByte(xDeviceTime.Hour), CByte(xDeviceTime.Day), CByte(xDeviceTime.Month), CByte(xDeviceTime.Year - 2000)}, 0, mDevice.Memory, &H4C, 6)
+        Dim xForm As New frmRTC
+        Assert.True(xForm.InitData(mMbc, ConnectedChanel, OpenConfig(mMbc, CopyOfModel())), xForm.ErrMessage)
+        xForm.Show()
+        Pump(Function() xForm.txtHwDateTime.Text <> "")
+        Dim xShown As Date = Date.ParseExact(xForm.txtHwDateTime.Text, "dd/MM/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+        Assert.InRange((Now.AddHours(-5) - xShown).TotalSeconds, -1, 3)
+        xForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub RebootEndsReconnectedWithTheDeviceButtonsOn()
+        Dim xForm As frmRC50Config = NewWindow(mMbc)
+        Connect(xForm)
+        Dim xState As String = Nothing
+        WhenShown(Of frmRebootHw)(Sub(d)
+                                      d.btnOk.PerformClick()
+                                      xState = d.lblState.Text
+                                      d.btnNo.PerformClick()
+                                  End Sub)
+        xForm.btnRebootHW.PerformClick()
+
+        Assert.Equal("Reconnect completed", xState)
+        Assert.Equal(&HAA, mDevice.Memory(&H5D))
+        Assert.True(xForm.btnReadConfig.Enabled)
+        System.Text.Encoding.ASCII.GetBytes("Boiler").CopyTo(mDevice.Memory, &H100)
+        xForm.btnReadConfig.PerformClick()
+        Assert.Equal("Boiler", xForm.MbcConfig.SystemConfig.ModuleName)
+        xForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AFailedRebootShowsWhyAndAnswersCancel()
+        Dim xChanel As bcChanel = ConnectedChanel()
+        Dim xForm As New frmRebootHw
+        xForm.InitData(mMbc, xChanel, OpenConfig(mMbc, CopyOfModel()))
+        xChanel.Disconnect()
+        xForm.Show()
+        xForm.btnOk.PerformClick()
+        Assert.StartsWith("Reboot System: ", xForm.lblState.Text)
+        Assert.Equal(1, xForm.RebootState)
+        xForm.btnNo.PerformClick()
+        Assert.Equal(System.Windows.Forms.DialogResult.Cancel, xForm.DialogResult)
+        xForm.Dispose()
+    End Sub
+
+    Private Function TagUpdateModeDialog() As frmTagUpdateMode
+        Dim xForm As New frmTagUpdateMode
+        Assert.True(xForm.InitData(mMbc, ConnectedChanel, OpenConfig(mMbc, CopyOfModel())), xForm.ErrMessage)
+        xForm.Show()
+        xForm.cboTbTagUpdateMode.SelectedIndex = 0
+        Return xForm
+    End Function
+
+    <Fact>
+    Public Sub TagUpdateModeEndsWithTheResponseAndAskForAReboot()
+        Dim xForm As frmTagUpdateMode = TagUpdateModeDialog()
+        xForm.optCmd1.Checked = True
+        xForm.chkBackup.Checked = True
+        Dim xMessage As String = Nothing
+        WhenMessage(Sub(t) xMessage = t)
+        xForm.btnOk.PerformClick()
+        Pump(Function() xMessage IsNot Nothing)
+
+        Assert.Equal("Please reboot module.", xMessage)
+        Assert.Equal(New Byte() {&H11, &H55}, mDevice.Memory.Skip(&H53).Take(2))
+        Assert.Equal("Tag update mode 11 set.", xForm.txtResp.Text)
+        Assert.Equal("Close", xForm.btnCancel.Text)
+        xForm.Dispose()
+    End Sub
+
+    <Theory>
+    <InlineData(0, True, False, False, &H10)>
+    <InlineData(0, False, True, False, &H11)>
+    <InlineData(0, False, False, False, &H12)>
+    <InlineData(1, False, False, True, &H20)>
+    <InlineData(1, False, False, False, &H21)>
+    Public Sub EachModeChoiceWritesTheModePlusItsOptionCode(ByVal xIndex As Integer, ByVal xUseExisting As Boolean, ByVal xBackup As Boolean, ByVal xRemainTags As Boolean, ByVal xWritten As Integer)
+        Dim xForm As frmTagUpdateMode = TagUpdateModeDialog()
+        xForm.cboTbTagUpdateMode.SelectedIndex = xIndex
+        xForm.optCmd1.Checked = Not xUseExisting
+        xForm.optCmd2.Checked = xUseExisting
+        xForm.chkBackup.Checked = xBackup
+        xForm.chkRemTag.Checked = xRemainTags
+        xForm.btnOk.PerformClick()
+        Pump(Function() mDevice.Memory(&H54) = &H55)
+        Assert.Equal(xWritten, mDevice.Memory(&H53))
+        xForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub StatusUpTo80KeepsPollingUntilAbortClosesTheDialog()
+        Dim xForm As frmTagUpdateMode = TagUpdateModeDialog()
+        xForm.btnOk.PerformClick()
+        Pump(Function() mDevice.Memory(&H54) = &H55)
+        mDevice.Memory(&H52) = 1
+        Pump(Function() xForm.lblState.Text = "Connecting to server")
+        Assert.Equal("Connecting to server", xForm.lblState.Text)
+        Assert.Equal("Abort", xForm.btnCancel.Text)
+        xForm.btnCancel.PerformClick()
+        Assert.True(xForm.Visible)
+        Pump(Function() Not xForm.Visible)
+        Assert.False(xForm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Status81EndsInErrorAndADeviceErrorOffersClose()
+        Dim xForm As frmTagUpdateMode = TagUpdateModeDialog()
+        xForm.btnOk.PerformClick()
+        Pump(Function() mDevice.Memory(&H54) = &H55)
+        mDevice.Memory(&H52) = &H81
+        Pump(Function() xForm.btnCancel.Text = "Close")
+        Assert.Equal("Error: cannot connect to server", xForm.lblState.Text)
+        xForm.Dispose()
+
+        Dim xChanel As bcChanel = ConnectedChanel()
+        xForm = New frmTagUpdateMode
+        xForm.InitData(mMbc, xChanel, OpenConfig(mMbc, CopyOfModel()))
+        xForm.Show()
+        xForm.cboTbTagUpdateMode.SelectedIndex = 0
+        xChanel.Disconnect()
+        xForm.btnOk.PerformClick()
+        Assert.StartsWith("Write Clear Status: ", xForm.lblState.Text)
+        Assert.Equal("Close", xForm.btnCancel.Text)
+        xForm.Dispose()
+    End Sub
+
     <Fact>
     Public Sub AChannelReportsARefusedConnectAndAMissingReply()
         Dim xFree As New DeviceServer

@@ -28,15 +28,15 @@ Module TestData
 End Module
 
 ''' <summary>
-''' Runs xAction on the first open form of type T once it shows, as a user answering a dialog that
-''' the program opens with ShowDialog.
+''' Runs xAction on the first open form of type T (and, with xWhich, of that kind) once it shows,
+''' as a user answering a dialog that the program opens with ShowDialog.
 ''' </summary>
 Module Dialogs
-    Public Sub WhenShown(Of T As System.Windows.Forms.Form)(ByVal xAction As Action(Of T))
+    Public Sub WhenShown(Of T As System.Windows.Forms.Form)(ByVal xAction As Action(Of T), Optional ByVal xWhich As Func(Of T, Boolean) = Nothing)
         Dim xTimer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler xTimer.Tick, Sub()
                                     For Each xForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
-                                        If TypeOf xForm Is T AndAlso xForm.Visible Then
+                                        If TypeOf xForm Is T AndAlso xForm.Visible AndAlso (xWhich Is Nothing OrElse xWhich(DirectCast(xForm, T))) Then
                                             xTimer.Stop()
                                             xAction(DirectCast(xForm, T))
                                             Exit For
@@ -44,6 +44,28 @@ Module Dialogs
                                     Next
                                 End Sub
         xTimer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message box with OK and hands its text, read from Mono's message box form,
+    ''' to xAction.
+    ''' </summary>
+    Public Sub WhenMessage(ByVal xAction As Action(Of String))
+        WhenShown(Of System.Windows.Forms.Form)(Sub(f)
+                                                    xAction(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                                    f.DialogResult = System.Windows.Forms.DialogResult.OK
+                                                End Sub, Function(f) f.GetType.Name = "MessageBoxForm")
+    End Sub
+
+    ''' <summary>
+    ''' Lets the forms' timers run until xDone holds, for at most xSeconds.
+    ''' </summary>
+    Public Sub Pump(ByVal xDone As Func(Of Boolean), Optional ByVal xSeconds As Double = 5)
+        Dim xUntil As Date = Now.AddSeconds(xSeconds)
+        Do Until xDone() OrElse Now > xUntil
+            System.Windows.Forms.Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
     End Sub
 
     ''' <summary>
