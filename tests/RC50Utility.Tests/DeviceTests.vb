@@ -112,6 +112,46 @@ Public Class DeviceTests
         xChanel.Disconnect()
     End Sub
 
+    <Fact>
+    Public Sub AutoReadRefusesZeroAndOver300AndOtherwiseRepeatsTheRead()
+        Dim xForm As frmRC50Config = WrittenWindow()
+        For Each xCase As String() In {New String() {"0", "Reading interval time is zero."}, New String() {"301", "Maximum interval time is 300sec."}}
+            Dim xMessage As String = Nothing
+            WhenMessage(Sub(t) xMessage = t)
+            xForm.txtAutoReadDataTagSec.Text = xCase(0)
+            xForm.chkAutoReadDatatag.Checked = True
+            Assert.Equal(xCase(1), xMessage)
+            Assert.False(xForm.chkAutoReadDatatag.Checked)
+        Next
+
+        xForm.txtAutoReadDataTagSec.Text = "1"
+        xForm.chkAutoReadDatatag.Checked = True
+        Assert.True(xForm.tmReadDatatag.Enabled)
+        Array.Copy(New Byte() {&H41, &H48, 0, 0}, 0, mDevice.Memory, &H2000 + 69, 4)
+        Pump(Function() New bcDataTag(xForm.MbcConfig.DataTagTB.Rows.Find("Flow")).TagLastValue = 12.5F, 3)
+        Assert.Equal(12.5F, New bcDataTag(xForm.MbcConfig.DataTagTB.Rows.Find("Flow")).TagLastValue)
+        xForm.chkAutoReadDatatag.Checked = False
+        xForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AutoRefreshTakesAtLeastOneSecondAndPollsAtOnce()
+        Dim xForm As frmRC50Config = NewWindow(mMbc)
+        Connect(xForm)
+        xForm.tb.SelectedIndex = 0
+        mDevice.Memory(&H52) = 1
+        xForm.txtAutoRefreshWSV.Text = "0"
+        xForm.chkAutoRefreshWSV.Checked = True
+        Assert.Equal("1", xForm.txtAutoRefreshWSV.Text)
+        Assert.Equal("Connecting to server", xForm.lblLastStatus.Text)
+        Assert.True(xForm.tmAutoRefreshWSV.Enabled)
+        mDevice.Memory(&H52) = 2
+        Pump(Function() xForm.lblLastStatus.Text = "Transferring buffered data", 3)
+        Assert.Equal("Transferring buffered data", xForm.lblLastStatus.Text)
+        xForm.chkAutoRefreshWSV.Checked = False
+        xForm.Dispose()
+    End Sub
+
     Private Function ConnectedChanel() As bcChanel
         Dim xChanel As bcChanel = mMbc.CreateChanel(enChanelType.TCPIP_Chanel, "127.0.0.1")
         Assert.True(xChanel.Connect, xChanel.ErrMessage)
