@@ -99,8 +99,7 @@ Public Class DeviceTests
     <Fact>
     Public Sub TheTaskDialogRefreshReadsTheTasksFromTheDevice()
         WrittenWindow().Dispose()
-        Dim xChanel As bcChanel = mMbc.CreateChanel(enChanelType.TCPIP_Chanel, "127.0.0.1")
-        Assert.True(xChanel.Connect, xChanel.ErrMessage)
+        Dim xChanel As bcChanel = ConnectedChanel()
         Dim xForm As New frmModTasks
         xForm.InitData(mMbc, xChanel)
         xForm.MBCConfig = OpenConfig(mMbc, CopyOfModel())
@@ -225,9 +224,9 @@ Public Class DeviceTests
         xForm.Dispose()
     End Sub
 
-    Private Function TagUpdateModeDialog() As frmTagUpdateMode
+    Private Function TagUpdateModeDialog(Optional ByVal xChanel As bcChanel = Nothing) As frmTagUpdateMode
         Dim xForm As New frmTagUpdateMode
-        Assert.True(xForm.InitData(mMbc, ConnectedChanel, OpenConfig(mMbc, CopyOfModel())), xForm.ErrMessage)
+        Assert.True(xForm.InitData(mMbc, If(xChanel, ConnectedChanel()), OpenConfig(mMbc, CopyOfModel())), xForm.ErrMessage)
         xForm.Show()
         xForm.cboTbTagUpdateMode.SelectedIndex = 0
         Return xForm
@@ -295,10 +294,7 @@ Public Class DeviceTests
         xForm.Dispose()
 
         Dim xChanel As bcChanel = ConnectedChanel()
-        xForm = New frmTagUpdateMode
-        xForm.InitData(mMbc, xChanel, OpenConfig(mMbc, CopyOfModel()))
-        xForm.Show()
-        xForm.cboTbTagUpdateMode.SelectedIndex = 0
+        xForm = TagUpdateModeDialog(xChanel)
         xChanel.Disconnect()
         xForm.btnOk.PerformClick()
         Assert.StartsWith("Write Clear Status: ", xForm.lblState.Text)
