@@ -42,6 +42,14 @@ Public Class frmNewMultiTags1
                 .DataSource = New DataView(MBC.DataSwapValueTb)
             End With
 
+            ' Mono's Binding drops the designer's formattingEnabled, and with it BindingComplete.
+            For Each xControl As Control In Controls
+                For Each xBinding As Binding In xControl.DataBindings
+                    xBinding.FormattingEnabled = True
+                    AddHandler xBinding.BindingComplete, AddressOf DataTag_BindingComplete
+                Next
+            Next
+
         Catch ex As Exception
             mErrMessage = ex.Message
             Return False
@@ -50,6 +58,16 @@ Public Class frmNewMultiTags1
         Return True
 
     End Function
+
+    ''' <summary>
+    ''' After a binding wrote to the tag, every bound control is read again from it, as .NET's
+    ''' BindingSource does and Mono's does not, so they show what the tag's setters changed.
+    ''' </summary>
+    Private Sub DataTag_BindingComplete(ByVal sender As Object, ByVal e As BindingCompleteEventArgs)
+        If e.BindingCompleteState = BindingCompleteState.Success AndAlso e.BindingCompleteContext = BindingCompleteContext.DataSourceUpdate Then
+            bscDataTag.ResetBindings(False)
+        End If
+    End Sub
 
     Private Sub cboRegType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRegType.SelectedIndexChanged
         Dim mrType As enModCmdNo
@@ -61,6 +79,8 @@ Public Class frmNewMultiTags1
         If cboRegType.SelectedIndex < 0 Then Exit Sub
 
         mrType = cboRegType.SelectedValue
+        ' Read before the filter: under Mono the filter moves cboTagType, whose binding writes the tag.
+        Dim xTagType As Short = mDataTag.TagType
 
         'Auto select & filter the valid tag type list:
         Select Case mrType
@@ -71,7 +91,7 @@ Public Class frmNewMultiTags1
                 ' offered. If the current type was filtered out, both the tag and the combo are
                 ' moved to UINT16 so they agree.
                 mdvTagType.RowFilter = "PropValue>1"
-                If mDataTag.TagType <= 1 Then
+                If xTagType <= 1 Then
                     mDataTag.TagType = enTagDataType.UINT16_type
                     cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
                 End If
@@ -79,7 +99,7 @@ Public Class frmNewMultiTags1
                 'Read input reg:
             Case enModCmdNo.Read_InputRegister
                 mdvTagType.RowFilter = "PropValue > 1 "
-                If mDataTag.TagType <= 1 Then
+                If xTagType <= 1 Then
                     mDataTag.TagType = enTagDataType.UINT16_type
                     cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
                 End If

@@ -181,11 +181,12 @@ Partial Public Class frmRC50Config
             Dim xbpMbcConfig As bpMbcConfig = MBC.CreateMbcConfig
             If Not xbpMbcConfig.Open(xmPath) Then
                 MsgBox(xbpMbcConfig.ErrMessage)
+            Else
+                ' Only a config that opened is taken; after a failure the window goes on without one.
+                MbcConfig = xbpMbcConfig
             End If
-            ' Assigned even when Open fails, so the window still gets a config to edit.
-            MbcConfig = xbpMbcConfig
-            RefreshConnectedCommandEnabled()
         End If
+        RefreshConnectedCommandEnabled()
     End Sub
 
     Private Sub SaveChange()
@@ -256,9 +257,8 @@ Partial Public Class frmRC50Config
                 MsgBox(xPath + vbCrLf + mErrMessage)
             Else
                 Update_UI(mpgconfig)
+                MbcConfig = mpgconfig
             End If
-
-            MbcConfig = mpgconfig
         End If
     End Sub
 
@@ -326,7 +326,7 @@ Partial Public Class frmRC50Config
 
     Private Sub RefreshConnectedCommandEnabled()
         ' Connected exactly when mChanel is set. Every connection change also stops auto-read and
-        ' resets its interval to 0.
+        ' resets its interval to 0, and stops auto-refresh.
         Dim xIsConnected As Boolean = mChanel IsNot Nothing
         btnConnect.Enabled = Not xIsConnected
         btnDisconnect.Enabled = xIsConnected
@@ -339,6 +339,7 @@ Partial Public Class frmRC50Config
         chkAutoReadDatatag.Enabled = xIsConnected
         chkAutoReadDatatag.Checked = False
         txtAutoReadDataTagSec.Text = "0"
+        chkAutoRefreshWSV.Checked = False
         chkAutoRefreshWSV.Enabled = xIsConnected
         txtAutoRefreshWSV.Enabled = xIsConnected
         btnAutoRefreshWSV.Enabled = xIsConnected

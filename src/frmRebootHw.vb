@@ -169,7 +169,7 @@ Public Class frmRebootHw
                 Next
                 If Not xExists Then
                     mState = 4
-                    lblState.Text = ErrMessage
+                    lblState.Text = xTcp.ErrMessage
                     btnNo.Enabled = True
                     Exit Sub
                 End If

@@ -12,19 +12,19 @@ Public Class cDaConn
     Inherits cNStepBase
 
     Private mConnection As SqliteConnection
+    Private mFile As String = ""
 
     Public Sub New(ByVal xType As DataProviderType, ByVal xConnectionString As String, ByVal xTimeout As Integer)
-        Dim xFile As String = ""
         For Each xPart As String In xConnectionString.Split(";"c)
             If xPart.Trim.StartsWith("Data Source=", StringComparison.OrdinalIgnoreCase) Then
-                xFile = xPart.Substring(xPart.IndexOf("="c) + 1).Trim
+                mFile = xPart.Substring(xPart.IndexOf("="c) + 1).Trim
             End If
         Next
-        mConnection = New SqliteConnection("Data Source=" & xFile & ";Version=3;FailIfMissing=True;Default Timeout=" & Math.Max(1, xTimeout \ 1000))
+        mConnection = New SqliteConnection("Data Source=" & mFile & ";Version=3;FailIfMissing=True;Default Timeout=" & Math.Max(1, xTimeout \ 1000))
         Try
             mConnection.Open()
         Catch ex As Exception
-            mErrMessage = xFile & ": " & ex.Message
+            mErrMessage = mFile & ": " & ex.Message
         End Try
     End Sub
 
@@ -47,8 +47,32 @@ Public Class cDaConn
     End Function
 
     Public Function CreateAdapter(ByVal xSql As String) As DbDataAdapter
-        Return New SqliteDataAdapter(xSql, mConnection)
+        Return New cDaAdapter(Me, xSql)
     End Function
+
+    ''' <summary>
+    ''' The adapter that CreateAdapter gives: a Fill that can't read the file or its table returns
+    ''' 0, and the connection's ErrMessage then names the file and the reason.
+    ''' </summary>
+    Private Class cDaAdapter
+        Inherits DbDataAdapter
+
+        Private mDC As cDaConn
+
+        Public Sub New(ByVal xDC As cDaConn, ByVal xSql As String)
+            mDC = xDC
+            SelectCommand = New SqliteCommand(xSql, xDC.mConnection)
+        End Sub
+
+        Protected Overrides Function Fill(ByVal xTables() As DataTable, ByVal xStart As Integer, ByVal xMax As Integer, ByVal xCommand As IDbCommand, ByVal xBehavior As CommandBehavior) As Integer
+            Try
+                Return MyBase.Fill(xTables, xStart, xMax, xCommand, xBehavior)
+            Catch ex As Exception
+                mDC.mErrMessage = mDC.mFile & ": " & ex.Message
+                Return 0
+            End Try
+        End Function
+    End Class
 
     ''' <summary>
     ''' Gives the adapter INSERT, UPDATE and DELETE commands for xSchema's table, built from its

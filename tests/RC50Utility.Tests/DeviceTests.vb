@@ -42,12 +42,18 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub ConnectAndDisconnectSwitchTheDeviceButtons()
-        Dim xForm As frmRC50Config = NewWindow(mMbc)
+        ' A window from File > New starts disconnected.
+        Dim xFirst As frmRC50Config = NewWindow(mMbc)
+        xFirst.smuNew.PerformClick()
+        Dim xForm As frmRC50Config = System.Windows.Forms.Application.OpenForms.OfType(Of frmRC50Config).Last
+        Assert.Equal("New Config", xForm.Text)
+        Assert.False(xForm.btnReadConfig.Enabled OrElse xForm.chkAutoRefreshWSV.Enabled)
         Connect(xForm)
         Assert.False(xForm.btnConnect.Enabled)
         xForm.btnDisconnect.PerformClick()
         Assert.False(xForm.btnReadConfig.Enabled)
         Assert.True(xForm.btnConnect.Enabled)
+        xFirst.Dispose()
         xForm.Dispose()
     End Sub
 
@@ -134,7 +140,7 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub AutoRefreshTakesAtLeastOneSecondAndPollsAtOnce()
+    Public Sub AutoRefreshTakesAtLeastOneSecondPollsAtOnceAndEndsOnDisconnect()
         Dim xForm As frmRC50Config = NewWindow(mMbc)
         Connect(xForm)
         xForm.tb.SelectedIndex = 0
@@ -147,7 +153,10 @@ Public Class DeviceTests
         mDevice.Memory(&H52) = 2
         Pump(Function() xForm.lblLastStatus.Text = "Transferring buffered data", 3)
         Assert.Equal("Transferring buffered data", xForm.lblLastStatus.Text)
-        xForm.chkAutoRefreshWSV.Checked = False
+        xForm.btnDisconnect.PerformClick()
+        Assert.False(xForm.chkAutoRefreshWSV.Checked)
+        Pump(Function() Not xForm.tmAutoRefreshWSV.Enabled, 2)
+        Assert.False(xForm.tmAutoRefreshWSV.Enabled)
         xForm.Dispose()
     End Sub
 

@@ -2,20 +2,42 @@ Public Class EditingTests
     <Fact>
     Public Sub NewMultiTagsAddsNumberedTagsAtFollowingAddressesAndBuildsTheirTask()
         Dim xForm As frmRC50Config = NewWindow(NewMbc())
+        Dim xShown As Integer() = Nothing
         WhenShown(Of frmNewMultiTags1)(Sub(d)
                                            d.txtNumTag.Text = "3"
-                                           d.DataTag.ModAddr = "40001"
+                                           ' Typed: the holding register offers no BIT, so the type follows.
+                                           d.ActiveControl = d.txtRegAddr
+                                           d.txtRegAddr.Text = "40001"
+                                           d.ActiveControl = d.txtNumTag
+                                           xShown = {CInt(d.cboRegType.SelectedValue), CInt(d.cboTagType.SelectedValue)}
                                            d.btnOk.PerformClick()
                                        End Sub)
         xForm.btnNewMultiTags.PerformClick()
 
+        Assert.Equal({CInt(enModCmdNo.Read_Holding), CInt(enTagDataType.UINT16_type)}, xShown)
         Dim xTags As DataRow() = xForm.MbcConfig.DataTagTB.Select("", "TagNo")
         Assert.Equal({"NewTag_01", "NewTag_02", "NewTag_03"}, xTags.Select(Function(r) CStr(r("TagName"))))
         Assert.Equal({0, 1, 2}, xTags.Select(Function(r) CInt(r("StartAddr"))))
+        Assert.All(xTags, Sub(r) Assert.Equal({CInt(enModCmdNo.Read_Holding), CInt(enTagDataType.UINT16_type)}, {CInt(r("CommandNo")), CInt(r("TagType"))}))
         Assert.Equal(3, xForm.MbcConfig.ModbusConfig.TotalOfTags)
         Assert.Equal(1, xForm.MbcConfig.MbTaskTB.Rows.Count)
         Assert.Equal(3, CInt(xForm.MbcConfig.MbTaskTB.Rows(0)("Quantity")))
         xForm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TheTagDialogShowsWhatAnotherDataTypeSets()
+        Dim xMbc As bpMbc = NewMbc()
+        Dim xConfig As bpMbcConfig = OpenConfig(xMbc, CopyOfModel())
+        AddTag(xConfig, "A", 1, enModCmdNo.Read_Holding, 0)
+        Dim xForm As New frmDataTag
+        Assert.True(xForm.InitData(xMbc), xForm.ErrMessage)
+        xForm.DataTag = New bcDataTag(xConfig.DataTagTB.Rows.Find("A"))
+        xForm.Show()
+        xForm.cboTagType.SelectedValue = CShort(enTagDataType.INT32_type)
+        Assert.Equal("2", xForm.txtQty.Text)
+        xForm.btnOk.PerformClick()
+        Assert.Equal(2, CInt(xConfig.DataTagTB.Rows.Find("A")("Quantity")))
     End Sub
 
     <Fact>

@@ -18,6 +18,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub OpenOfAMissingFileOrOfOneWithoutRegistersFailsWithAMessageNamingTheFile()
+        Dim xMbc As bpMbc = NewMbc()
+        ' The application database is an SQLite file without Reg_AddrMap.
+        For Each xPath As String In {IO.Path.Combine(Folder, "nosuch.mbc"), IO.Path.Combine(Folder, "RC50Utility.db")}
+            Dim xConfig As bpMbcConfig = xMbc.CreateMbcConfig
+            Assert.False(xConfig.Open(xPath))
+            Assert.Contains(xPath, xConfig.ErrMessage)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub OpenFillsThePagesOfThePrototype()
         Dim xConfig As bpMbcConfig = OpenConfig(NewMbc(), IO.Path.Combine(Folder, "model.rcc"))
         Assert.Equal("module1", xConfig.SystemConfig.ModuleName)
