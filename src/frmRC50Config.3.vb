@@ -186,6 +186,7 @@ Partial Public Class frmRC50Config
                 MbcConfig = xbpMbcConfig
             End If
         End If
+        ' Every window, one from New too, sets its device buttons from its connection.
         RefreshConnectedCommandEnabled()
     End Sub
 
