@@ -34,13 +34,7 @@ Public Class frmDataTag
 				.ValueMember = "PropValue"
 				.DataSource = New DataView(MBC.DataSwapValueTb)
 			End With
-			' Mono's Binding drops the designer's formattingEnabled, and with it BindingComplete.
-			For Each xControl As Control In Controls
-				For Each xBinding As Binding In xControl.DataBindings
-					xBinding.FormattingEnabled = True
-					AddHandler xBinding.BindingComplete, AddressOf DataTag_BindingComplete
-				Next
-			Next
+			ResetAfterEachWrite(Me, bscDataTag)
 			Return True
 		Catch ex As Exception
 			mErrMessage = ex.Message
@@ -49,16 +43,6 @@ Public Class frmDataTag
 	End Function
 	Private mDataTag As bcDataTag = Nothing
 	Private mDataTagTemp As bcDataTag = Nothing
-
-	''' <summary>
-	''' After a binding wrote to the tag, every bound control is read again from it, as .NET's
-	''' BindingSource does and Mono's does not, so they show what the tag's setters changed.
-	''' </summary>
-	Private Sub DataTag_BindingComplete(ByVal sender As Object, ByVal e As BindingCompleteEventArgs)
-		If e.BindingCompleteState = BindingCompleteState.Success AndAlso e.BindingCompleteContext = BindingCompleteContext.DataSourceUpdate Then
-			bscDataTag.ResetBindings(False)
-		End If
-	End Sub
 
 	Private Sub cboRegType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRegType.SelectedIndexChanged
 		' Selection events also fire while InitData assigns data sources, before any tag is set;
