@@ -181,8 +181,12 @@ Partial Public Class frmRC50Config
             Dim xbpMbcConfig As bpMbcConfig = MBC.CreateMbcConfig
             If Not xbpMbcConfig.Open(xmPath) Then
                 MsgBox(xbpMbcConfig.ErrMessage)
+                ' A file that can't be opened is reported, and the window then opens the prototype,
+                ' so it still gets a config to edit; only if that fails too does it go on without one.
+                If xmPath <> ConfigFilePrototype AndAlso xbpMbcConfig.Open(ConfigFilePrototype) Then
+                    MbcConfig = xbpMbcConfig
+                End If
             Else
-                ' Only a config that opened is taken; after a failure the window goes on without one.
                 MbcConfig = xbpMbcConfig
             End If
         End If

@@ -146,7 +146,7 @@ Public Class frmRebootHw
                 Next
                 If Not xExists Then
                     mState = 3
-                    lblState.Text = ErrMessage
+                    lblState.Text = "Port " & xComm.COMPort.PortName & " did not come back after the reboot."
                     btnNo.Enabled = True
                     Exit Sub
                 End If
