@@ -68,8 +68,8 @@ Public Class ZaldedorProtocol
         ByteLength = CType(xData.Length / 2, UInt16)
         MessageData = xData
 
-        ' Empty data, or a single character, rounds to 0, and no frame is built.
-        If ByteLength <= 0 Then
+        ' Empty data, or an odd number of characters, has no whole bytes, and no frame is built.
+        If ByteLength <= 0 OrElse xData.Length Mod 2 <> 0 Then
             mErrMessage = "RegData is not valided."
             Return Nothing
         End If

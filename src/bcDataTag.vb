@@ -474,16 +474,18 @@ Public Class bcDataTag
     ''' example "40100" gives Read_Holding and StartAddr 99.
     ''' </summary>
     Public Sub SetRegAddrFromModAddr()
-        Dim xModAddr As String = ModAddr
+        Dim xModAddr As String = ModAddr.Trim
         ' Text shorter than five characters is discarded and ModAddr is rebuilt from the current
         ' command and start register.
-        If xModAddr.Trim.Length < 5 Then
+        If xModAddr.Length < 5 Then
             SetModAddrFromRegAddr()
             Exit Sub
         End If
-        ' Everything after the first character is the one-based register number. The conversion
-        ' throws if that part is not numeric.
-        Dim xCalcStartAddr As Integer = CType(xModAddr.Substring(1), Integer) - 1
+        ' Everything after the first character is the one-based register number. A part that is
+        ' not all digits, or too large for an Integer, parses as zero.
+        Dim xCalcStartAddr As Integer
+        Integer.TryParse(xModAddr.Substring(1), Globalization.NumberStyles.None, Nothing, xCalcStartAddr)
+        xCalcStartAddr -= 1
         ' A register number of zero, as in "40000", gives -1, which has no register, so the
         ' previous address is restored instead.
         If xCalcStartAddr < 0 Then

@@ -150,25 +150,23 @@ Public Class bcModbusConfig
     End Set
   End Property
 
-  Public Property ModbusTimeout1() As Short
+  Public Property ModbusTimeout1() As Integer
     Get
-      ' The product is Integer arithmetic, so stored values above 327 exceed Short range and CType
-      ' throws OverflowException. A stored 25 reads as 2500 ms.
-      Return CType(ModbusTimeout * 100, Short) 'unit is 0.1 so need convert to ms
+      ' The product is Integer arithmetic, so every stored value fits. A stored 25 reads as 2500 ms.
+      Return ModbusTimeout * 100 'unit is 0.1 so need convert to ms
     End Get
-    Set(ByVal Value As Short)
+    Set(ByVal Value As Integer)
       ' Value / 100 is Double division and CType rounds half to even. 1234 ms stores 12, which
       ' reads back as 1200, and 250 ms stores 2.
       ModbusTimeout = CType(Value / 100, Short)
     End Set
   End Property
-  Public Property DelayBetweenTask1() As Short
+  Public Property DelayBetweenTask1() As Integer
     Get
-      ' The stored unit is 10 ms, so 50 reads as 500. Stored values above 3276 overflow Short and
-      ' CType throws.
-      Return CType(DelayBetweenTask * 10, Short)
+      ' The stored unit is 10 ms, so 50 reads as 500.
+      Return DelayBetweenTask * 10
     End Get
-    Set(ByVal Value As Short)
+    Set(ByVal Value As Integer)
       ' CInt rounds half to even, so 25 stores 2 and 35 stores 4; up to 5 ms is lost per write.
       DelayBetweenTask = CInt(Value / 10)
     End Set

@@ -870,7 +870,7 @@ Public Class bpMbcConfig
             v += 1
             dr.Item("TagNo") = v
         Next
-
+        Return True
     End Function
 
     ''' <summary>

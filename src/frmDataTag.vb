@@ -49,19 +49,21 @@ Public Class frmDataTag
 		' the null check skips them.
 		If Not mDataTagTemp Is Nothing AndAlso cboRegType.SelectedIndex >= 0 Then
 			' Register types 1 and 2 allow only tag type 1; types 3 and 4 filter it out and fall
-			' back to UINT16 only when the stored tag type is 1 or lower.
+			' back to UINT16 only when the edited tag type is 1 or lower. It is read before the
+			' filter, which can move cboTagType, whose binding writes the edited tag.
+			Dim xTagType As Short = mDataTagTemp.TagType
 			Select Case CInt(cboRegType.SelectedValue)
 				Case 1, 2
 					mdvTagType.RowFilter = "PropValue=1"
 					cboTagType.SelectedValue = CShort(1)
 				Case 4
 					mdvTagType.RowFilter = "PropValue > 1 "
-					If mDataTag.TagType <= 1 Then
+					If xTagType <= 1 Then
 						cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
 					End If
 				Case 3
 					mdvTagType.RowFilter = "PropValue>1"
-					If mDataTag.TagType <= 1 Then
+					If xTagType <= 1 Then
 						cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
 					End If
 			End Select

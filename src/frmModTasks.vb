@@ -46,6 +46,7 @@ Public Class frmModTasks
             .ValueMember = "PropValue"
 
         End With
+        Return True
     End Function
 
     Public Property MBCConfig() As bpMbcConfig

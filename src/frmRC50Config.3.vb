@@ -170,6 +170,7 @@ Partial Public Class frmRC50Config
             If Not InitData(My.Application.MbcApp) Then
                 MsgBox(mErrMessage)
                 Me.Close()
+                Exit Sub
             End If
             Dim xmPath As String = ""
             If My.Application.CommandLineArgs.Count > 0 Then
@@ -250,7 +251,7 @@ Partial Public Class frmRC50Config
 
     Private Sub smuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles smuOpen.Click
         SaveChange()
-        If mChanel Is Nothing Then
+        If mChanel IsNot Nothing Then
             btnDisconnect_Click(btnDisconnect, Nothing)
         End If
 

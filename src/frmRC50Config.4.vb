@@ -182,6 +182,8 @@ Partial Public Class frmRC50Config
                     otherTag.ScaleOutputMin = objTag.ScaleOutputMin
                     otherTag.ScaleOutputMax = objTag.ScaleOutputMax
                     otherTag.DecimalPoint = objTag.DecimalPoint
+                    otherTag.AdjustGain = objTag.AdjustGain
+                    otherTag.AdjustOffset = objTag.AdjustOffset
                     otherTag.CalScaleResolution()
                     ' This steps by the Quantity of the row just added, not by objTag.Quantity.
                     lngAddr += otherTag.Quantity
@@ -266,8 +268,8 @@ Partial Public Class frmRC50Config
         Dim objs As DataRow() = objTable.Select("IsSelected=True")
         Dim obj As DataRow
         For Each obj In objs
-            ' Delete removes rows added since the last AcceptChanges at once. Rows loaded earlier
-            ' are only marked Deleted and stay in Rows until changes are accepted.
+            ' Delete removes rows added since the last AcceptChanges at once. Nothing accepts the
+            ' changes of this table, so loaded tags are added rows too and go at once as well.
             obj.Delete()
         Next
         mbpConfig.ModbusConfig.TotalOfTags = objTable.Rows.Count
@@ -321,9 +323,9 @@ Partial Public Class frmRC50Config
     '' [2009-10-10]
     Private Sub chkAutoRefreshWSV_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAutoRefreshWSV.CheckedChanged
         ' Auto-refresh needs a connected channel. Unchecking here raises this event again, and
-        ' that call returns at this same check.
-        If Me.mChanel Is Nothing OrElse Not Me.mChanel.Connected Then
-            If chkAutoRefreshWSV.Checked Then chkAutoRefreshWSV.Checked = False
+        ' that call, like any uncheck, stops the timer and frees the interval and the button.
+        If chkAutoRefreshWSV.Checked AndAlso (Me.mChanel Is Nothing OrElse Not Me.mChanel.Connected) Then
+            chkAutoRefreshWSV.Checked = False
             Return
         End If
         If Not chkAutoRefreshWSV.Checked Then

@@ -153,8 +153,8 @@ Public Class frmRTC
         If mMbcConfig Is Nothing Then Exit Sub
         If mChanel Is Nothing Then Exit Sub
         Dim xHwDateTime As DateTime = dtpSetHwDateTime.Value
-        txtPCDateTime.Text = xHwDateTime.ToString("dd/MM/yyyy HH:mm:ss")
-        txtPCDateTime.Tag = xHwDateTime
+        txtHwDateTime.Text = xHwDateTime.ToString("dd/MM/yyyy HH:mm:ss")
+        txtHwDateTime.Tag = xHwDateTime
         mMbcConfig.SystemStatus.SystemTime = xHwDateTime
         If Not WriteSystemTime() Then
             MsgBox(ErrMessage)

@@ -110,6 +110,8 @@ Public Class frmRebootHw
         Dim n As Integer = 0
         Dim xExists As Boolean = False
         lblState.Text = "Reconnecting to Hardware."
+        ' Painted now, since the waits below hold the UI thread.
+        Application.DoEvents()
         Select Case mChanel.GetType.Name
             Case GetType(bcChanelComm).Name
                 Dim xComm As bcChanelComm = DirectCast(mChanel, bcChanelComm)

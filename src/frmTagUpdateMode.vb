@@ -152,8 +152,9 @@ Public Class frmTagUpdateMode
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' While the module is being polled (states 1 and 2), Abort only sets state -1. The form
         ' then closes on the next tick instead of in the middle of a send. Before sending, and
-        ' after polling ends, the form closes at once.
+        ' from state 3 on, the timer is stopped and the form closes at once.
         If mState = 0 OrElse mState >= 3 Then
+            Me.tm.Enabled = False
             Me.Close()
             Exit Sub
         End If

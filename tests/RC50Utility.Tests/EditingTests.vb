@@ -8,6 +8,8 @@ Public Class EditingTests
                                            ' Typed: the holding register offers no BIT, so the type follows.
                                            d.ActiveControl = d.txtRegAddr
                                            d.txtRegAddr.Text = "40001"
+                                           d.ActiveControl = d.txtAdjGain
+                                           d.txtAdjGain.Text = "2"
                                            d.ActiveControl = d.txtNumTag
                                            xShown = {CInt(d.cboRegType.SelectedValue), CInt(d.cboTagType.SelectedValue)}
                                            d.btnOk.PerformClick()
@@ -19,6 +21,7 @@ Public Class EditingTests
         Assert.Equal({"NewTag_01", "NewTag_02", "NewTag_03"}, xTags.Select(Function(r) CStr(r("TagName"))))
         Assert.Equal({0, 1, 2}, xTags.Select(Function(r) CInt(r("StartAddr"))))
         Assert.All(xTags, Sub(r) Assert.Equal({CInt(enModCmdNo.Read_Holding), CInt(enTagDataType.UINT16_type)}, {CInt(r("CommandNo")), CInt(r("TagType"))}))
+        Assert.All(xTags, Sub(r) Assert.Equal(2.0F, CSng(r("AdjustGain"))))
         Assert.Equal(3, xForm.MbcConfig.ModbusConfig.TotalOfTags)
         Assert.Equal(1, xForm.MbcConfig.MbTaskTB.Rows.Count)
         Assert.Equal(3, CInt(xForm.MbcConfig.MbTaskTB.Rows(0)("Quantity")))
@@ -34,6 +37,10 @@ Public Class EditingTests
         Assert.True(xForm.InitData(xMbc), xForm.ErrMessage)
         xForm.DataTag = New bcDataTag(xConfig.DataTagTB.Rows.Find("A"))
         xForm.Show()
+        ' A register type without BIT, after one that forced BIT, falls back to UINT16.
+        xForm.cboRegType.SelectedValue = CShort(enModCmdNo.Read_Coil)
+        xForm.cboRegType.SelectedValue = CShort(enModCmdNo.Read_Holding)
+        Assert.Equal(CInt(enTagDataType.UINT16_type), CInt(xForm.cboTagType.SelectedValue))
         xForm.cboTagType.SelectedValue = CShort(enTagDataType.INT32_type)
         Assert.Equal("2", xForm.txtQty.Text)
         xForm.btnOk.PerformClick()

@@ -36,6 +36,8 @@ Public Class TagRuleTests
         Assert.Equal("10010", xTag.ModAddr)
         xTag.ModAddr = "40000"
         Assert.Equal("10010", xTag.ModAddr)
+        xTag.ModAddr = "4ABCD"
+        Assert.Equal("10010", xTag.ModAddr)
         ' An unknown prefix falls back to input register 1.
         xTag.ModAddr = "90005"
         Assert.Equal("30001", xTag.ModAddr)
@@ -53,7 +55,7 @@ Public Class TagRuleTests
         EditingTests.AddTag(xConfig, "C", 1, enModCmdNo.Read_Holding, 2)
         xConfig.DataTagTB.Rows.Find("A")("TagNo") = 9
         xConfig.DataTagTB.Rows.Find("C")("TagNo") = 5
-        xConfig.RearrangeTagNo()
+        Assert.True(xConfig.RearrangeTagNo())
         Assert.Equal({"B", "C", "A"}, xConfig.DataTagTB.Select("", "TagNo").Select(Function(r) CStr(r("TagName"))))
         Assert.Equal({1, 2, 3}, xConfig.DataTagTB.Select("", "TagNo").Select(Function(r) CInt(r("TagNo"))))
     End Sub

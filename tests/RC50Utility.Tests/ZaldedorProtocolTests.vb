@@ -13,6 +13,7 @@ Public Class ZaldedorProtocolTests
         ' Address 0x10, length 2 and data 10 + 11 sum to 39, and 256 - 39 = 217 (0xD9).
         Assert.Equal("#01WREG001000020A0BD9" & vbCr, ASCII.GetString(mProtocol.EncodeWREG(1, &H10, "0A0B")))
         Assert.Null(mProtocol.EncodeWREG(1, &H10, ""))
+        Assert.Null(mProtocol.EncodeWREG(1, &H10, "0A0"))
     End Sub
 
     <Fact>
