@@ -1,4 +1,4 @@
-Imports NSSLib3A1
+Imports NSSLib
 
 Public Class frmModTasks
     Private mErrMessage As String

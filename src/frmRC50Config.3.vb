@@ -1,7 +1,4 @@
-Imports RC50Protocol
 Imports NSSLib
-Imports NSSLib.DATime
-Imports NSSLib.DAComm
 
 Partial Public Class frmRC50Config
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,3 @@
-Imports NSSLib.WisModMaster
 Imports System.Data.SqlClient
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

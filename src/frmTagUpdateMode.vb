@@ -1,4 +1,4 @@
-Imports NSSLib3A1.NSSLib3A1
+Imports NSSLib
 
 Public Class frmTagUpdateMode
 
