@@ -3,7 +3,7 @@
 ''' callers cannot tell a missing value from a stored empty string or zero.
 ''' </summary>
 Public Class bcRegDefineType
-    Inherits NSSLib.cSolriLinEntity
+    Inherits NSSLib.cNStepEntity
 
 #Region "標準宣告"
     Public Sub New()

@@ -1,4 +1,4 @@
-' Stand-in for NSSLib's cNStepEntity and cSolriLinEntity: a typed wrapper over one DataRow.
+' Stand-in for NSSLib's cNStepEntity: a typed wrapper over one DataRow.
 Public Class cNStepEntity
     Protected mdrSource As DataRow
 
@@ -43,8 +43,4 @@ Public Class cNStepEntity
             mdrSource(xName) = value
         End Set
     End Property
-End Class
-
-Public Class cSolriLinEntity
-    Inherits cNStepEntity
 End Class
