@@ -150,7 +150,7 @@ Public Class bcModbusConfig
     End Set
   End Property
 
-  Public Property ModbusTimeout1() As Integer
+  Public Property ModbusTimeoutMs() As Integer
     Get
       ' The product is Integer arithmetic, so every stored value fits. A stored 25 reads as 2500 ms.
       Return ModbusTimeout * 100 'unit is 0.1 so need convert to ms
@@ -161,7 +161,7 @@ Public Class bcModbusConfig
       ModbusTimeout = CType(Value / 100, Short)
     End Set
   End Property
-  Public Property DelayBetweenTask1() As Integer
+  Public Property DelayBetweenTaskMs() As Integer
     Get
       ' The stored unit is 10 ms, so 50 reads as 500.
       Return DelayBetweenTask * 10

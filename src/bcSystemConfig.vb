@@ -93,7 +93,7 @@ Public Class bcSystemConfig
     ''' Reads the host name when it is not blank and otherwise falls back to IP4HostAddress, so
     ''' whitespace-only host names are treated as empty.
     ''' </summary>
-    Public Property HostName1() As String
+    Public Property HostNameOrAddress() As String
         Get
             If Hostname.Trim.Length > 0 Then Return Hostname
             Return IP4HostAddress

@@ -207,8 +207,8 @@ Public Class bpMbcConfig
                 vBytes = ConvAsciiToByte(xAsciiString, xByteLength)
 
                 ' Example: "0001E240" is read as 123456.
-                Dim v20BitValue As UInt32 = BitConverter.ToUInt32(New Byte() {vBytes(3), vBytes(2), vBytes(1), vBytes(0)}, 0)
-                Return v20BitValue
+                Dim v32BitValue As UInt32 = BitConverter.ToUInt32(New Byte() {vBytes(3), vBytes(2), vBytes(1), vBytes(0)}, 0)
+                Return v32BitValue
 
             Case esRegDataType.FLOAT_TYPE
                 vBytes = ConvAsciiToByte(xAsciiString, xByteLength)
@@ -299,8 +299,8 @@ Public Class bpMbcConfig
             Case esRegDataType.UINT32_TYPE
                 vBytes = ConvAsciiToByte(xAsciiString, xByteLength)
 
-                Dim v20BitValue As UInt32 = BitConverter.ToUInt32(New Byte() {vBytes(3), vBytes(2), vBytes(1), vBytes(0)}, 0)
-                Return v20BitValue
+                Dim v32BitValue As UInt32 = BitConverter.ToUInt32(New Byte() {vBytes(3), vBytes(2), vBytes(1), vBytes(0)}, 0)
+                Return v32BitValue
 
             Case esRegDataType.FLOAT_TYPE
                 vBytes = ConvAsciiToByte(xAsciiString, xByteLength)
@@ -423,18 +423,18 @@ Public Class bpMbcConfig
 
             Case esRegDataType.IPV4_TYPE
                 Dim vIP As String = CType(xValue, String)
-                Dim vPodPos1 As Integer = vIP.IndexOf(".")
-                Dim vPodPos2 As Integer = vIP.IndexOf(".", vPodPos1 + 1)
-                Dim vPodPos3 As Integer = vIP.IndexOf(".", vPodPos2 + 1)
+                Dim vDotPos1 As Integer = vIP.IndexOf(".")
+                Dim vDotPos2 As Integer = vIP.IndexOf(".", vDotPos1 + 1)
+                Dim vDotPos3 As Integer = vIP.IndexOf(".", vDotPos2 + 1)
 
                 Dim vBytes As Byte() = New Byte(3) {}
                 ' Text without three dots leaves all four bytes 0 and is stored as "00000000"; a
                 ' part that is not a number from 0 to 255 makes CByte throw.
-                If vPodPos1 >= 0 AndAlso vPodPos2 > vPodPos1 AndAlso vPodPos3 > vPodPos2 Then
-                    vBytes(0) = CByte(vIP.Substring(0, vPodPos1))
-                    vBytes(1) = CByte(vIP.Substring(vPodPos1 + 1, vPodPos2 - vPodPos1 - 1))
-                    vBytes(2) = CByte(vIP.Substring(vPodPos2 + 1, vPodPos3 - vPodPos2 - 1))
-                    vBytes(3) = CByte(vIP.Substring(vPodPos3 + 1))
+                If vDotPos1 >= 0 AndAlso vDotPos2 > vDotPos1 AndAlso vDotPos3 > vDotPos2 Then
+                    vBytes(0) = CByte(vIP.Substring(0, vDotPos1))
+                    vBytes(1) = CByte(vIP.Substring(vDotPos1 + 1, vDotPos2 - vDotPos1 - 1))
+                    vBytes(2) = CByte(vIP.Substring(vDotPos2 + 1, vDotPos3 - vDotPos2 - 1))
+                    vBytes(3) = CByte(vIP.Substring(vDotPos3 + 1))
                 End If
 
                 Return ConvByteToAscii(vBytes)

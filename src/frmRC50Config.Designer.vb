@@ -849,7 +849,7 @@ Partial Class frmRC50Config
         '
         'TextBox2
         '
-        Me.TextBox2.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bscModConfig, "ModbusTimeout1", True))
+        Me.TextBox2.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bscModConfig, "ModbusTimeoutMs", True))
         Me.TextBox2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
         Me.TextBox2.Location = New System.Drawing.Point(506, 105)
         Me.TextBox2.MaxLength = 4
@@ -872,7 +872,7 @@ Partial Class frmRC50Config
         '
         'txtTaskDelayMs
         '
-        Me.txtTaskDelayMs.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bscModConfig, "DelayBetweenTask1", True))
+        Me.txtTaskDelayMs.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bscModConfig, "DelayBetweenTaskMs", True))
         Me.txtTaskDelayMs.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
         Me.txtTaskDelayMs.Location = New System.Drawing.Point(168, 105)
         Me.txtTaskDelayMs.MaxLength = 4
@@ -1452,7 +1452,7 @@ Partial Class frmRC50Config
         '
         'txtHostName
         '
-        Me.txtHostName.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bscSystemConfig, "Hostname1", True))
+        Me.txtHostName.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bscSystemConfig, "HostNameOrAddress", True))
         Me.txtHostName.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
         Me.txtHostName.Location = New System.Drawing.Point(154, 27)
         Me.txtHostName.MaxLength = 32

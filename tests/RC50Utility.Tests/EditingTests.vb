@@ -119,13 +119,13 @@ Public Class EditingTests
             Assert.Equal(3, .Intervaltime_Hours)
             Assert.Equal(30, .Intervaltime_Mins)
 
-            .HostName1 = "10.1.2.3"
+            .HostNameOrAddress = "10.1.2.3"
             Assert.Equal("10.1.2.3", .IP4HostAddress)
             Assert.Equal("", .Hostname)
-            .HostName1 = "logger.local"
+            .HostNameOrAddress = "logger.local"
             Assert.Equal("logger.local", .Hostname)
             Assert.Equal("0.0.0.0", .IP4HostAddress)
-            Assert.Equal("logger.local", .HostName1)
+            Assert.Equal("logger.local", .HostNameOrAddress)
         End With
     End Sub
 
