@@ -55,7 +55,6 @@ Public Class ZaldedorProtocol
     Public Function EncodeWREG(xStationNo As Byte, xStartAddr As UInt16, xData As String) As Byte()
         Dim mMessage As System.Text.StringBuilder
         Dim xSum As Integer
-        Dim mBytes() As Byte
         Dim i As Integer
         Dim mByteData() As Byte
 
@@ -104,9 +103,7 @@ Public Class ZaldedorProtocol
 
         mMessage.Append(xSum.ToString("X2") & mEndOfFrameChar)
 
-        mBytes = System.Text.Encoding.ASCII.GetBytes(mMessage.ToString)
-
-        Return mBytes
+        Return System.Text.Encoding.ASCII.GetBytes(mMessage.ToString)
     End Function
 
     Public Function Decode(ByVal xReceivedByte() As Byte) As Boolean
@@ -147,7 +144,7 @@ Public Class ZaldedorProtocol
 
         ' The function name is expected at offset 0, so a reply starting with the start character
         ' is rejected.
-        If xReceivedByte(0) = Asc(CStr(mStartFrameChar)) Then
+        If xReceivedByte(0) = Asc(mStartFrameChar) Then
             mErrMessage = "Can't specified protocol function."
             Return False
         End If

@@ -521,10 +521,10 @@ Public Class bcSystemConfig
             If mdrSource.IsNull("ExtrasEnable") Then
                 Return 0
             Else
-                ' The column is read as Int16 and widened through Integer to UInt32. A
-                ' negative stored value such as -1 makes CUInt throw an OverflowException. The
-                ' column name is "ExtrasEnable", not the property name.
-                Return CUInt(CInt(DirectCast(mdrSource.Item("ExtrasEnable"), Int16)))
+                ' The column is read as Int16 and widened to UInt32. A negative stored value
+                ' such as -1 makes CUInt throw an OverflowException. The column name is
+                ' "ExtrasEnable", not the property name.
+                Return CUInt(DirectCast(mdrSource.Item("ExtrasEnable"), Int16))
             End If
         End Get
         Set(ByVal Value As UInt32)

@@ -1413,7 +1413,6 @@ Public Class bpMbc
         Dim res As New DataTable()
         Dim bcReg As New bcRegAddrMap()
         Dim c1 As DataColumn
-        Dim rw As DataRow
         Dim rwReg As DataRow
 
         Dim colName As String
