@@ -48,20 +48,20 @@ Public Class frmDataTag
 		' Selection events also fire while InitData assigns data sources, before any tag is set;
 		' the null check skips them.
 		If Not mDataTagTemp Is Nothing AndAlso cboRegType.SelectedIndex >= 0 Then
-			' Register types 1 and 2 allow only tag type 1; types 3 and 4 filter it out and fall
-			' back to UINT16 only when the edited tag type is 1 or lower. It is read before the
+			' Coils and discrete inputs allow only BIT; holding and input registers filter it out and
+			' fall back to UINT16 only when the edited tag type is BIT or lower. It is read before the
 			' filter, which can move cboTagType, whose binding writes the edited tag.
 			Dim xTagType As Short = mDataTagTemp.TagType
 			Select Case CInt(cboRegType.SelectedValue)
-				Case 1, 2
+				Case enModCmdNo.Read_Coil, enModCmdNo.Read_Discrete
 					mdvTagType.RowFilter = "PropValue=1"
-					cboTagType.SelectedValue = CShort(1)
-				Case 4
+					cboTagType.SelectedValue = CShort(enTagDataType.BIT_type)
+				Case enModCmdNo.Read_InputRegister
 					mdvTagType.RowFilter = "PropValue > 1 "
 					If xTagType <= 1 Then
 						cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
 					End If
-				Case 3
+				Case enModCmdNo.Read_Holding
 					mdvTagType.RowFilter = "PropValue>1"
 					If xTagType <= 1 Then
 						cboTagType.SelectedValue = CShort(enTagDataType.UINT16_type)
@@ -81,7 +81,7 @@ Public Class frmDataTag
 			txtAdjGain.ReadOnly = False
 			txtAdjOffset.ReadOnly = False
 			Select Case CInt(cboTagType.SelectedValue)
-				Case 1 'boolean
+				Case enTagDataType.BIT_type
 					txtQty.ReadOnly = True
 					' The swap list is narrowed by data width; this cast needs cboDataSwap to keep
 					' a DataView as its source.
@@ -90,7 +90,7 @@ Public Class frmDataTag
 					txtInMax.ReadOnly = True
 					txtAdjGain.ReadOnly = True
 					txtAdjOffset.ReadOnly = True
-				Case 2 'text 
+				Case enTagDataType.CHAR_type
 					txtQty.ReadOnly = True
 					DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 0"
 					txtInMin.ReadOnly = True
@@ -98,7 +98,7 @@ Public Class frmDataTag
 					txtOutMin.ReadOnly = True
 					txtOutMax.ReadOnly = True
 					txtDecimal.ReadOnly = True
-				Case 3, 4, 10 'uint16, int16, bcd16
+				Case enTagDataType.INT8_Type, enTagDataType.UINT8_type, enTagDataType.BCD8_type
 					txtQty.ReadOnly = True
 					DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 1"
 					txtInMin.ReadOnly = False
@@ -106,7 +106,7 @@ Public Class frmDataTag
 					txtOutMin.ReadOnly = False
 					txtOutMax.ReadOnly = False
 					txtDecimal.ReadOnly = False
-				Case 5, 6, 11	  '32bit
+				Case enTagDataType.INT16_type, enTagDataType.UINT16_type, enTagDataType.BCD16_type
 					txtQty.ReadOnly = True
 					DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 1"
 					txtInMin.ReadOnly = False
@@ -114,7 +114,7 @@ Public Class frmDataTag
 					txtOutMin.ReadOnly = False
 					txtOutMax.ReadOnly = False
 					txtDecimal.ReadOnly = False
-				Case 7, 8, 9, 12   ' 64bit
+				Case enTagDataType.INT32_type, enTagDataType.UINT32_type, enTagDataType.FLOAT_type, enTagDataType.BCD32_type
 					txtQty.ReadOnly = True
 					DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 3"
 					txtInMin.ReadOnly = False
@@ -122,7 +122,7 @@ Public Class frmDataTag
 					txtOutMin.ReadOnly = False
 					txtOutMax.ReadOnly = False
 					txtDecimal.ReadOnly = False
-				Case 13  ' group
+				Case enTagDataType.STRING_type
 					txtQty.ReadOnly = False
 					DirectCast(cboDataSwap.DataSource, DataView).RowFilter = "PropValue <= 0"
 					txtInMin.ReadOnly = True

@@ -93,7 +93,7 @@ Public Class frmNewMultiTags1
                 mdvTagType.RowFilter = "PropValue=1"
                 ' Only the combo is set here; the OnPropertyChanged binding on SelectedValue
                 ' carries the value to the tag.
-                cboTagType.SelectedValue = CShort(1)
+                cboTagType.SelectedValue = CShort(enTagDataType.BIT_type)
 
         End Select
 

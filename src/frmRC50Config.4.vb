@@ -63,10 +63,10 @@ Partial Public Class frmRC50Config
             .TagNo = objTable.Rows.Count + 1
             .TagName = "NewTag" & .TagNo.ToString("00")
             .SlaveAddr = 1
-            .CommandNo = 2
+            .CommandNo = enModCmdNo.Read_Discrete
             .StartAddr = 0
             .Quantity = 1
-            .TagType = 1
+            .TagType = enTagDataType.BIT_type
             .ScaleInputMin = 0
             .ScaleInputMax = 1.0
             .ScaleOutputMin = 0
@@ -101,10 +101,10 @@ Partial Public Class frmRC50Config
             .TagNo = objTable.Rows.Count + 1
             .TagName = "NewTag"
             .SlaveAddr = 1
-            .CommandNo = 2
+            .CommandNo = enModCmdNo.Read_Discrete
             .StartAddr = 0
             .Quantity = 1
-            .TagType = 1
+            .TagType = enTagDataType.BIT_type
             .ScaleInputMin = 0
             .ScaleInputMax = 1.0
             .ScaleOutputMin = 0
