@@ -368,7 +368,7 @@ Public Class bpMbcConfig
                 ' Text is padded with CR up to the register length and cut to it;
                 ' ConvByteToStringAscii turns the CRs into 00 terminators. Longer text is
                 ' truncated.
-                Dim vString As String = Left((CType(xValue, String)).PadRight(xByteLength, Chr(13)), xByteLength)
+                Dim vString As String = Left((CType(xValue, String)).PadRight(xByteLength, ControlChars.Cr), xByteLength)
                 Dim vBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(vString)
                 vString = ConvByteToStringAscii(vBytes)
                 Return vString
